@@ -46,7 +46,7 @@ Public Class Particles
     Public Function Init(ByRef TVCore As TV3DemoPlugin.Core) As Boolean Implements TV3DemoPlugin.Plugins.ITV3DemoPlugin.Init
         ' The path is relative, so it resolves against the process's working directory. This call
         ' is outside any Try, so a missing or malformed file throws straight out of Init.
-        _XML.Load("media\particlesystems\particles.xml")
+        _XML.Load("media/particlesystems/particles.xml")
 
         ' Lets go!
         LoadNextSystem(TVCore)

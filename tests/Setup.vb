@@ -1,0 +1,32 @@
+' The forms under test share one display and the engine's shared state: one test at a time.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+Module Setup
+
+    ''' <summary>A control of the form by its name, wherever it sits in the form.</summary>
+    Function Find(Of T As Control)(ByVal form As Form, ByVal sName As String) As T
+        Return CType(form.Controls.Find(sName, True)(0), T)
+    End Function
+
+    ''' <summary>
+    ''' Runs the action, closing each modal window (a message box) that it opens, as a person
+    ''' would; returns how many were closed.
+    ''' </summary>
+    Function CloseModals(ByVal action As Action) As Integer
+        Dim iClosed As Integer = 0
+        Dim timer As New Timer With {.Interval = 100}
+        AddHandler timer.Tick, Sub()
+                                   For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
+                                       If f.Modal Then f.Close() : iClosed += 1
+                                   Next
+                               End Sub
+        timer.Start()
+        Try
+            action()
+        Finally
+            timer.Dispose()
+        End Try
+        Return iClosed
+    End Function
+
+End Module
