@@ -10,16 +10,11 @@ End Class
 Public Class DockContainer
     Inherits Panel
 
-    Private _LayoutSystem As SplitLayoutSystem
-
     Public Property Manager As SandDockManager
 
-    Public Property LayoutSystem As SplitLayoutSystem
-        Get
-            Return _LayoutSystem
-        End Get
+    ''' <summary>Fills the container with the windows of the layout; with none, it takes no room.</summary>
+    Public WriteOnly Property LayoutSystem As SplitLayoutSystem
         Set(ByVal value As SplitLayoutSystem)
-            _LayoutSystem = value
             Dim bHasWindow As Boolean = False
             For Each layout As LayoutSystemBase In value.Children
                 For Each window As DockControl In CType(layout, ControlLayoutSystem).Controls

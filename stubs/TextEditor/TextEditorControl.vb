@@ -8,7 +8,6 @@ Public Class TextEditorControl
 
     Private ReadOnly _Area As New TextAreaControl()
     Private ReadOnly _Document As New Document.DefaultDocument()
-    Private _LineViewerStyle As Document.LineViewerStyle = TextEditor.Document.LineViewerStyle.None
 
     Public Property AllowCaretBeyondEOL As Boolean
     Public Property IsIconBarVisible As Boolean
@@ -47,12 +46,8 @@ Public Class TextEditorControl
     End Property
 
     ''' <summary>CurrentLine marks the caret's line by selecting it; None takes the mark away.</summary>
-    Public Property LineViewerStyle As Document.LineViewerStyle
-        Get
-            Return _LineViewerStyle
-        End Get
+    Public WriteOnly Property LineViewerStyle As Document.LineViewerStyle
         Set(ByVal value As Document.LineViewerStyle)
-            _LineViewerStyle = value
             Dim area As TextBox = _Area.TextArea
             Dim iStart As Integer = area.GetFirstCharIndexOfCurrentLine()
             If value = TextEditor.Document.LineViewerStyle.CurrentLine Then
