@@ -39,6 +39,7 @@ Public Class LauncherTests
         timer.Dispose()
 
         Assert.Null(scene.Troll)
+        Assert.Null(scene.Floor)
         Assert.Empty(Application.OpenForms.OfType(Of frmRender).Where(Function(form) form.Visible))
         Dim sDebug As String = File.ReadAllText(Path.Combine(Application.StartupPath, "debug.txt"))
         Assert.Contains("Init3DWindowed", sDebug)

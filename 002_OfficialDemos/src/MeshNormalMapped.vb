@@ -75,6 +75,9 @@ Public Class MeshNormalMapped
     Public Function Cleanup(ByRef TVCore As TV3DemoPlugin.Core) As Boolean Implements TV3DemoPlugin.Plugins.ITV3DemoPlugin.Cleanup
         Troll.Destroy()
         Troll = Nothing
+        Floor.Destroy()
+        Floor = Nothing
+        TVCore.LightEngine.DeleteLight(TVCore.LightEngine.GetLightFromName("DefaultPointLight"))
     End Function
 #End Region
 

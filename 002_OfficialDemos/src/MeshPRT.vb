@@ -76,6 +76,9 @@ Public Class MeshPRT
     Public Function Cleanup(ByRef TVCore As TV3DemoPlugin.Core) As Boolean Implements TV3DemoPlugin.Plugins.ITV3DemoPlugin.Cleanup
         Troll.Destroy()
         Troll = Nothing
+        Floor.Destroy()
+        Floor = Nothing
+        TVCore.LightEngine.DeleteLight(TVCore.LightEngine.GetLightFromName("DefaultPointLight"))
     End Function
 #End Region
 
@@ -96,11 +99,11 @@ Public Class MeshPRT
         TVCore.LightEngine.SetLightPosition(TVCore.LightEngine.GetLightFromName("DefaultPointLight"), _
         ((Math.Cos(TVCore.Engine.TickCount * 0.003)) * 0.7), 2.0, ((Math.Sin(TVCore.Engine.TickCount * 0.003)) * 0.7))
 
-        ' Order matters. The floor must be drawn before FinalizeShadows so the troll's shadow
-        ' lands on it. The troll is drawn afterwards.
+        ' Order matters. The floor and the troll must both be drawn before FinalizeShadows so the
+        ' troll's shadow lands on the floor.
         Floor.Render()
-        TVCore.Scene.FinalizeShadows()
         Troll.Render()
+        TVCore.Scene.FinalizeShadows()
 
     End Sub
 

@@ -86,6 +86,11 @@ Public Class MeshShader
     Public Function Cleanup(ByRef TVCore As TV3DemoPlugin.Core) As Boolean Implements TV3DemoPlugin.Plugins.ITV3DemoPlugin.Cleanup
         Troll.Destroy()
         Troll = Nothing
+        Floor.Destroy()
+        Floor = Nothing
+        MrWiggle.Destroy()
+        MrWiggle = Nothing
+        TVCore.LightEngine.DeleteLight(TVCore.LightEngine.GetLightFromName("DefaultPointLight"))
     End Function
 #End Region
 

@@ -60,11 +60,19 @@ namespace RALVEVEX
     public class TVLightEngine
     {
         readonly Dictionary<string, int> lights = new Dictionary<string, int>();
+        int created;
 
         public int CreatePointLight(TV_3DVECTOR position, float r, float g, float b, float radius, string name, int specularPower)
         {
-            lights[name] = lights.Count + 1;
+            lights[name] = ++created;
             return lights[name];
+        }
+
+        public void DeleteLight(int light)
+        {
+            foreach (var entry in new List<KeyValuePair<string, int>>(lights))
+                if (entry.Value == light)
+                    lights.Remove(entry.Key);
         }
 
         public int GetLightFromName(string name)

@@ -99,5 +99,6 @@ namespace RALVEVEX
         public string GetLastError() { return lastError; }
 
         public void SetEffectParamFloat(string name, float value) { }
+        public void Destroy() { }
     }
 }
