@@ -42,21 +42,27 @@ Public Class ConverterTests
     End Sub
 
     <Fact>
-    Public Sub ConvertRunsTheConverterAndWritesTheDestination()
+    Public Sub ConvertRunsTheConverterAndTellsItsResult()
         Dim sFolder As String = NewFolder()
         Dim sSource As String = Path.Combine(sFolder, "ship.3ds")
         File.WriteAllText(sSource, "3ds model bytes")
+        Dim messages As New List(Of String)
         Using f As New Converter_GUI.frmMain()
             f.Show()
             Find(Of TextBox)(f, "txtSrc").Text = sSource
             Find(Of RadioButton)(f, "radioExportMat").Checked = True
             Find(Of RadioButton)(f, "radioOrientTV3D").Checked = True
 
-            ' "Model successfully converted." once converter.exe has ended.
-            Assert.Equal(1, CloseModals(Sub() Find(Of Button)(f, "btnConvert").PerformClick()))
+            CloseModals(Sub() Find(Of Button)(f, "btnConvert").PerformClick(), messages)
+            Assert.Equal("3ds model bytes", File.ReadAllText(Path.Combine(sFolder, "ship.TVM")))
+
+            ' The source is gone when the converter runs: it fails, and the user is told so.
+            File.Delete(sSource)
+            CloseModals(Sub() Find(Of Button)(f, "btnConvert").PerformClick(), messages)
         End Using
 
-        Assert.Equal("3ds model bytes", File.ReadAllText(Path.Combine(sFolder, "ship.TVM")))
+        Assert.Equal({"Model successfully converted.",
+                      "The model could not be converted (converter.exe ended with code 1)."}, messages)
     End Sub
 
     Private Shared Function NewFolder() As String

@@ -10,13 +10,17 @@ Module Setup
 
     ''' <summary>
     ''' Runs the action, closing each modal window (a message box) that it opens, as a person
-    ''' would; returns how many were closed.
+    ''' would; returns how many were closed. Where a list is given, each message box's text
+    ''' (Mono keeps it in msgbox_text) is added to it.
     ''' </summary>
-    Function CloseModals(ByVal action As Action) As Integer
+    Function CloseModals(ByVal action As Action, Optional ByVal messages As List(Of String) = Nothing) As Integer
         Dim iClosed As Integer = 0
         Dim timer As New Timer With {.Interval = 100}
         AddHandler timer.Tick, Sub()
                                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
+                                       If f.Modal AndAlso messages IsNot Nothing Then
+                                           messages.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(f)))
+                                       End If
                                        If f.Modal Then f.Close() : iClosed += 1
                                    Next
                                End Sub

@@ -209,12 +209,20 @@ Public Class frmMain
             MsgBoxStyle.RetryCancel Or MsgBoxStyle.Exclamation) _
             <> MsgBoxResult.Retry Then
                 sExec.Kill()
+                sExec.Dispose()
                 sExec = Nothing
                 Exit Sub
             End If
         Loop
 
-        MsgBox("Model successfully converted.", MsgBoxStyle.Information Or MsgBoxStyle.OKOnly)
+        ' The converter ends with a code other than 0 when it could not convert the model.
+        If sExec.ExitCode = 0 Then
+            MsgBox("Model successfully converted.", MsgBoxStyle.Information Or MsgBoxStyle.OKOnly)
+        Else
+            MsgBox("The model could not be converted (converter.exe ended with code " & sExec.ExitCode & ").", _
+            MsgBoxStyle.Critical Or MsgBoxStyle.OKOnly)
+        End If
+        sExec.Dispose()
 
     End Sub
 
