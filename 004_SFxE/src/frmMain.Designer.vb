@@ -266,6 +266,7 @@ Partial Class frmMain
         '
         'topSandDock
         '
+        Me.topSandDock.Dock = System.Windows.Forms.DockStyle.Top
         Me.topSandDock.LayoutSystem = New TD.SandDock.SplitLayoutSystem(250, 400, System.Windows.Forms.Orientation.Horizontal, New TD.SandDock.LayoutSystemBase() {})
         Me.topSandDock.Location = New System.Drawing.Point(0, 0)
         Me.topSandDock.Manager = Me.SandDockManager1
