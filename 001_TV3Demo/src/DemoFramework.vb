@@ -77,6 +77,7 @@ Public Class DemoFramework
         ' _Render is only created in windowed mode.
         If _Render Is Nothing = False Then
             _Render.Hide()
+            _Render.Dispose()
             _Render = Nothing
         End If
     End Sub
