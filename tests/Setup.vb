@@ -18,10 +18,10 @@ Module Setup
         Dim timer As New Timer With {.Interval = 100}
         AddHandler timer.Tick, Sub()
                                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
-                                       If f.Modal AndAlso messages IsNot Nothing Then
-                                           messages.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(f)))
+                                       If f.Modal Then
+                                           If messages IsNot Nothing Then messages.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(f)))
+                                           f.Close() : iClosed += 1
                                        End If
-                                       If f.Modal Then f.Close() : iClosed += 1
                                    Next
                                End Sub
         timer.Start()
