@@ -3,7 +3,7 @@ using System;
 namespace TV3DemoPlugin.Plugins
 {
     /// <summary>
-    /// Interface for that of the PlugIn system. (Phase 2)
+    /// Interface of the PlugIn system.
     /// </summary>
     public interface ITV3DemoPlugin
     {
