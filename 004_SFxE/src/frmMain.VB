@@ -43,7 +43,7 @@ Public Class frmMain
         CType(Me.txtHLSLc.ActiveTextAreaControl.TextArea, System.Windows.Forms.Control).AllowDrop = True
     End Sub
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Controls.Add(Me.txtHLSLc)
         Me.txtHLSLc.BringToFront()
         Me.mainStatusBar.SendToBack()
@@ -109,7 +109,7 @@ Public Class frmMain
         End If
     End Sub
 
-    Private Sub Form1_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
+    Private Sub frmMain_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         pTV = Nothing
     End Sub
 
