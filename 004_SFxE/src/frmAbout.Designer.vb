@@ -2,7 +2,7 @@
 Partial Class frmAbout
     Inherits System.Windows.Forms.Form
 
-    'Form overrides dispose to clean up the component list.;
+    'Form overrides dispose to clean up the component list.
     Protected Overloads Overrides Sub Dispose(ByVal disposing As Boolean)
         If disposing Then
             If Not (components Is Nothing) Then
@@ -12,14 +12,14 @@ Partial Class frmAbout
         MyBase.Dispose(disposing)
     End Sub
 
-    'Required by the Windows Form Designer;
+    'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
 
     Friend WithEvents lblName As System.Windows.Forms.Label
     Friend WithEvents btnOK As System.Windows.Forms.Button
 
-    'NOTE: The following procedure is required by the Windows Form Designer;
-    'It can be modified using the Windows Form Designer.  ;
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
         Me.lblName = New System.Windows.Forms.Label()
         Me.btnOK = New System.Windows.Forms.Button()

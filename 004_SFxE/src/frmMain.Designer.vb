@@ -1,7 +1,7 @@
 Partial Class frmMain
     Inherits System.Windows.Forms.Form
 
-    'Form overrides dispose to clean up the component list.;
+    'Form overrides dispose to clean up the component list.
     Protected Overloads Overrides Sub Dispose(ByVal disposing As Boolean)
         If disposing Then
             If Not (components Is Nothing) Then
@@ -11,7 +11,7 @@ Partial Class frmMain
         MyBase.Dispose(disposing)
     End Sub
 
-    'Required by the Windows Form Designer;
+    'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
 
     Friend WithEvents MenuItem6 As System.Windows.Forms.MenuItem
@@ -51,8 +51,8 @@ Partial Class frmMain
     Friend WithEvents MenuItem15 As System.Windows.Forms.MenuItem
     Friend WithEvents MenuItem13 As System.Windows.Forms.MenuItem
 
-    'NOTE: The following procedure is required by the Windows Form Designer;
-    'It can be modified using the Windows Form Designer.  ;
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
         Dim resources As System.Resources.ResourceManager = New System.Resources.ResourceManager(GetType(frmMain))

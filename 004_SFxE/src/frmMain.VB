@@ -23,7 +23,7 @@ Public Class frmMain
 
         InitializeComponent()
 
-        'Add any initialization after the InitializeComponent() call;
+        'Add any initialization after the InitializeComponent() call
 
         CType(Me.txtHLSLc, System.Windows.Forms.Control).Dock = System.Windows.Forms.DockStyle.Fill
         Me.txtHLSLc.Document.HighlightingStrategy = TextEditor.Document.HighlightingStrategyFactory.CreateHighlightingStrategy("HLSL")
@@ -52,7 +52,7 @@ Public Class frmMain
         pTV.Init3DWindowed(Me.Handle, True)
         pScene = New RALVEVEX.TVScene
         pShader = pScene.CreateShader("defaultShader")
-        'Open if commandline specifies a file';
+        'Open if commandline specifies a file
         Dim sCmd() As String
         sCmd = Environment.GetCommandLineArgs
         If sCmd.Length > 1 Then
@@ -68,7 +68,7 @@ Public Class frmMain
     End Sub
 
     Private Sub MenuItem5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem5.Click
-        'Open a new FX or text file.;
+        'Open a new FX or text file.
         If Me.dlgOpen.ShowDialog() = 1 Then
             Me.sFileName = Me.dlgOpen.FileName
             Me.txtHLSLc.LoadFile(Me.sFileName, True)
@@ -89,7 +89,7 @@ Public Class frmMain
                     Dim s As String
                     s = pShader.GetLastError
                     Me.textOutput.Text = s
-                    Dim i 'Line number;
+                    Dim i 'Line number
                     Try
                         i = CInt(Mid(s, 2, InStr(s, ")") - 2))
                         Me.txtHLSLc.ActiveTextAreaControl.Caret.Line = i - 1
@@ -114,7 +114,7 @@ Public Class frmMain
     End Sub
 
     Private Sub MenuItem4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem4.Click
-        'New Command.;
+        'New Command.
         Me.txtHLSLc.Text = ""
         Me.bFileOpen = True
         Me.bFileSaved = False
@@ -132,7 +132,7 @@ Public Class frmMain
         End If
     End Sub
     Private Sub SaveFileAs()
-        'Save As commands, Saves a file using the Save As dialog.;
+        'Save As commands, Saves a file using the Save As dialog.
         If Me.dlgSave.ShowDialog() = 1 Then
             Me.sFileName = Me.dlgSave.FileName
             Me.txtHLSLc.SaveFile(Me.sFileName)
@@ -146,12 +146,12 @@ Public Class frmMain
     End Sub
 
     Private Sub MenuItem8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem8.Click
-        'Exit Program.;
+        'Exit Program.
         Me.Close()
     End Sub
 
     Private Sub MenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem3.Click
-        'Show about dialog.;
+        'Show about dialog.
         Dim f As New frmAbout
         f.ShowDialog()
     End Sub
