@@ -14,18 +14,18 @@ Public Class frmMain
         Me.bFileSaved = False
         Me.sFileName = ""
         Me.txtHLSLc = New TextEditor.TextEditorControl
-        AddHandler CType(Me.txtHLSLc, System.Windows.Forms.Control).DragEnter, AddressOf Me.txtHLSLc_DragEnter
-        AddHandler CType(Me.txtHLSLc, System.Windows.Forms.Control).DragDrop, AddressOf Me.txtHLSLc_DragDrop
-        AddHandler CType(Me.txtHLSLc.ActiveTextAreaControl, System.Windows.Forms.Control).DragEnter, AddressOf Me.txtHLSLc_DragEnter
-        AddHandler CType(Me.txtHLSLc.ActiveTextAreaControl, System.Windows.Forms.Control).DragDrop, AddressOf Me.txtHLSLc_DragDrop
-        AddHandler CType(Me.txtHLSLc.ActiveTextAreaControl.TextArea, System.Windows.Forms.Control).DragEnter, AddressOf Me.txtHLSLc_DragEnter
-        AddHandler CType(Me.txtHLSLc.ActiveTextAreaControl.TextArea, System.Windows.Forms.Control).DragDrop, AddressOf Me.txtHLSLc_DragDrop
+        AddHandler Me.txtHLSLc.DragEnter, AddressOf Me.txtHLSLc_DragEnter
+        AddHandler Me.txtHLSLc.DragDrop, AddressOf Me.txtHLSLc_DragDrop
+        AddHandler Me.txtHLSLc.ActiveTextAreaControl.DragEnter, AddressOf Me.txtHLSLc_DragEnter
+        AddHandler Me.txtHLSLc.ActiveTextAreaControl.DragDrop, AddressOf Me.txtHLSLc_DragDrop
+        AddHandler Me.txtHLSLc.ActiveTextAreaControl.TextArea.DragEnter, AddressOf Me.txtHLSLc_DragEnter
+        AddHandler Me.txtHLSLc.ActiveTextAreaControl.TextArea.DragDrop, AddressOf Me.txtHLSLc_DragDrop
 
         InitializeComponent()
 
         'Add any initialization after the InitializeComponent() call
 
-        CType(Me.txtHLSLc, System.Windows.Forms.Control).Dock = System.Windows.Forms.DockStyle.Fill
+        Me.txtHLSLc.Dock = System.Windows.Forms.DockStyle.Fill
         Me.txtHLSLc.Document.HighlightingStrategy = TextEditor.Document.HighlightingStrategyFactory.CreateHighlightingStrategy("HLSL")
         Me.txtHLSLc.AllowCaretBeyondEOL = False
         Me.txtHLSLc.IsIconBarVisible = False
@@ -37,10 +37,10 @@ Public Class frmMain
         Me.txtHLSLc.ShowTabs = False
         Me.txtHLSLc.ShowVRuler = False
         Me.txtHLSLc.ShowInvalidLines = False
-        CType(Me.txtHLSLc, System.Windows.Forms.Control).AllowDrop = True
-        CType(Me.txtHLSLc.ActiveTextAreaControl, System.Windows.Forms.Control).AllowDrop = True
-        CType(Me.txtHLSLc.ActiveTextAreaControl, System.Windows.Forms.Panel).BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        CType(Me.txtHLSLc.ActiveTextAreaControl.TextArea, System.Windows.Forms.Control).AllowDrop = True
+        Me.txtHLSLc.AllowDrop = True
+        Me.txtHLSLc.ActiveTextAreaControl.AllowDrop = True
+        Me.txtHLSLc.ActiveTextAreaControl.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.txtHLSLc.ActiveTextAreaControl.TextArea.AllowDrop = True
     End Sub
 
     Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
