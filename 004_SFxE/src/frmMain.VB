@@ -69,7 +69,7 @@ Public Class frmMain
 
     Private Sub MenuItem5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem5.Click
         'Open a new FX or text file.
-        If Me.dlgOpen.ShowDialog() = 1 Then
+        If Me.dlgOpen.ShowDialog() = DialogResult.OK Then
             Me.sFileName = Me.dlgOpen.FileName
             Me.txtHLSLc.LoadFile(Me.sFileName, True)
             Me.txtHLSLc.Document.HighlightingStrategy = TextEditor.Document.HighlightingStrategyFactory.CreateHighlightingStrategy("HLSL")
@@ -133,7 +133,7 @@ Public Class frmMain
     End Sub
     Private Sub SaveFileAs()
         'Save As commands, Saves a file using the Save As dialog.
-        If Me.dlgSave.ShowDialog() = 1 Then
+        If Me.dlgSave.ShowDialog() = DialogResult.OK Then
             Me.sFileName = Me.dlgSave.FileName
             Me.txtHLSLc.SaveFile(Me.sFileName)
             Me.bFileSaved = True
@@ -173,7 +173,7 @@ Public Class frmMain
 
     Private Sub txtHLSLc_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles txtHLSLc.DragDrop
         Dim s() As String
-        s = e.Data.GetData("FileDrop", False)
+        s = e.Data.GetData(DataFormats.FileDrop, False)
         sFileName = s(0)
         Me.txtHLSLc.LoadFile(s(0), True)
         Me.txtHLSLc.Document.HighlightingStrategy = TextEditor.Document.HighlightingStrategyFactory.CreateHighlightingStrategy("HLSL")
