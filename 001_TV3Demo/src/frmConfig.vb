@@ -41,7 +41,7 @@ Public Class frmConfig
     End Sub
 
     ' Configuration form startup
-    Private Sub frmMain_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmConfig_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim i As Integer
 
         ' Enumerate the available display adapters
