@@ -19,7 +19,7 @@ Public Class LauncherTests
                           "(Official Demos) Mesh and PRT -v1.0",
                           "(Official Demos) Mesh and Shaders -v1.0",
                           "(Official Demos) Various Particle Effects - v1.0"},
-                         Find(Of ListBox)(f, "chklstScenes").Items.Cast(Of String).OrderBy(Function(s) s, StringComparer.Ordinal))
+                         Find(Of ListBox)(f, "lstScenes").Items.Cast(Of String).OrderBy(Function(s) s, StringComparer.Ordinal))
         Finally
             ' Closing the launcher ends the process.
             f.Hide()

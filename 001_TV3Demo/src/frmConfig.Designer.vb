@@ -32,7 +32,7 @@ Partial Class frmConfig
         Me.GroupBox2 = New System.Windows.Forms.GroupBox
         Me.rtbInfo = New System.Windows.Forms.RichTextBox
         Me.GroupBox3 = New System.Windows.Forms.GroupBox
-        Me.chklstScenes = New System.Windows.Forms.ListBox
+        Me.lstScenes = New System.Windows.Forms.ListBox
         Me.linkDownloadScenes = New System.Windows.Forms.LinkLabel
         Me.btnLaunch = New System.Windows.Forms.Button
         Me.GroupBox1.SuspendLayout()
@@ -143,7 +143,7 @@ Partial Class frmConfig
         'GroupBox3
         '
         Me.GroupBox3.BackColor = System.Drawing.Color.Transparent
-        Me.GroupBox3.Controls.Add(Me.chklstScenes)
+        Me.GroupBox3.Controls.Add(Me.lstScenes)
         Me.GroupBox3.Controls.Add(Me.linkDownloadScenes)
         Me.GroupBox3.Controls.Add(Me.btnLaunch)
         Me.GroupBox3.Font = New System.Drawing.Font("Arial", 9.75!, CType((System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Italic), System.Drawing.FontStyle), System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -155,14 +155,14 @@ Partial Class frmConfig
         Me.GroupBox3.TabStop = False
         Me.GroupBox3.Text = "Installed Scenes"
         '
-        'chklstScenes
+        'lstScenes
         '
-        Me.chklstScenes.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.chklstScenes.ItemHeight = 15
-        Me.chklstScenes.Location = New System.Drawing.Point(16, 24)
-        Me.chklstScenes.Name = "chklstScenes"
-        Me.chklstScenes.Size = New System.Drawing.Size(440, 304)
-        Me.chklstScenes.TabIndex = 9
+        Me.lstScenes.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lstScenes.ItemHeight = 15
+        Me.lstScenes.Location = New System.Drawing.Point(16, 24)
+        Me.lstScenes.Name = "lstScenes"
+        Me.lstScenes.Size = New System.Drawing.Size(440, 304)
+        Me.lstScenes.TabIndex = 9
         '
         'linkDownloadScenes
         '
@@ -226,6 +226,6 @@ Partial Class frmConfig
     Friend WithEvents rtbInfo As System.Windows.Forms.RichTextBox
     Friend WithEvents btnLaunch As System.Windows.Forms.Button
     Friend WithEvents chkWindowed As System.Windows.Forms.CheckBox
-    Friend WithEvents chklstScenes As System.Windows.Forms.ListBox
+    Friend WithEvents lstScenes As System.Windows.Forms.ListBox
 
 End Class

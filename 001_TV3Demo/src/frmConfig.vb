@@ -29,7 +29,7 @@ Public Class frmConfig
     End Structure
 
     ''' <summary>
-    ''' _Scenes and _Files are parallel to the chklstScenes items. Entry n of each list describes
+    ''' _Scenes and _Files are parallel to the lstScenes items. Entry n of each list describes
     ''' list item n, so RunScene can index all three with SelectedIndex.
     ''' </summary>
     Private _Scenes As New ArrayList
@@ -75,10 +75,10 @@ Public Class frmConfig
         Call chkWindowed_CheckedChanged(Nothing, Nothing)
 
         ' Set focus to listbox
-        chklstScenes.Focus()
+        lstScenes.Focus()
 
         ' Empty listbox
-        If chklstScenes.Items.Count = 0 Then
+        If lstScenes.Items.Count = 0 Then
             ' Without any scene there is nothing to launch, so the process ends here.
             Me.Hide()
             MsgBox("Unable to locate any valid plugin scenes.", MsgBoxStyle.Critical)
@@ -186,7 +186,7 @@ Public Class frmConfig
                         ' The temporary instance only supplies the display name, so the plugin
                         ' needs a public parameterless constructor. The index returned here equals
                         ' this entry's position in _Scenes and _Files.
-                        d._Index = chklstScenes.Items.Add(setup.PluginName)
+                        d._Index = lstScenes.Items.Add(setup.PluginName)
                         setup = Nothing
 
                         ' Add to the scene lists
@@ -206,7 +206,7 @@ Public Class frmConfig
         ' before the scene runs, and the engine is released before the launcher reappears.
         Dim oPlugin As ITV3DemoPlugin
 
-        If chklstScenes.SelectedIndex = -1 Then Exit Sub
+        If lstScenes.SelectedIndex = -1 Then Exit Sub
 
         ' Close functionality
         Me.Hide()
@@ -215,10 +215,10 @@ Public Class frmConfig
         DemoFramework.Init(chkWindowed.Checked, CStr(lstResolutions.SelectedItem), True)
 
         ' Find the scene's information
-        Dim d As DemoScene = CType(_Scenes.Item(chklstScenes.SelectedIndex), DemoScene)
+        Dim d As DemoScene = CType(_Scenes.Item(lstScenes.SelectedIndex), DemoScene)
 
         ' Load the plugin DLL into memory
-        d._Assembly = Reflection.Assembly.LoadFrom(CStr(_Files.Item(chklstScenes.SelectedIndex)))
+        d._Assembly = Reflection.Assembly.LoadFrom(CStr(_Files.Item(lstScenes.SelectedIndex)))
 
         ' Create an instance of the plugin and make the scene engine aware of it
         oPlugin = CType(d._Assembly.CreateInstance(d._Plugin), ITV3DemoPlugin)
@@ -258,7 +258,7 @@ Public Class frmConfig
     Private Sub btnLaunch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLaunch.Click
         ' With Option Strict Off, a Nothing SelectedItem compares equal to "", so nothing runs
         ' without a selection.
-        If Not chklstScenes.SelectedItem = "" Then
+        If Not lstScenes.SelectedItem = "" Then
             Call RunScene()
         End If
     End Sub
@@ -286,11 +286,11 @@ Public Class frmConfig
         e.Handled = True
     End Sub
 
-    Private Sub chklstScenes_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles chklstScenes.DoubleClick
+    Private Sub lstScenes_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstScenes.DoubleClick
         Call RunScene()
     End Sub
 
-    Private Sub chklstScenes_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chklstScenes.SelectedIndexChanged
+    Private Sub lstScenes_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lstScenes.SelectedIndexChanged
 
     End Sub
 End Class
