@@ -22,10 +22,8 @@ Public Class frmConfig
 
     Private Structure DemoScene
         Public _Assembly As Assembly
-        Public _Plugin As String
-        ' Plugin's full name
-        Public _Index As Integer
-        ' Index in the ListBox
+        Public _Plugin As String ' Plugin's full name
+        Public _Index As Integer ' Index in the ListBox
     End Structure
 
     ''' <summary>
