@@ -167,7 +167,7 @@ Public Class frmMain
     Private Sub btnConvert_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnConvert.Click
 
         Dim sExecOptions As String
-        Dim sExec As New Process()
+        Dim oExec As New Process()
 
         Select Case txtSrc.Text.Substring(txtSrc.Text.Length - 3, 3).ToLower()
             Case "3ds"
@@ -194,35 +194,35 @@ Public Class frmMain
                 ' leave empty for future expandability
         End Select
 
-        sExec.StartInfo.FileName = Application.StartupPath & "\converter.exe"
+        oExec.StartInfo.FileName = Application.StartupPath & "\converter.exe"
         ' The argument order is quoted source, quoted destination, then options. For 3DS that is
         ' export mode then orientation, for MDL only orientation, and for OBJ none, since an unset
         ' string adds nothing.
-        sExec.StartInfo.Arguments = """" & txtSrc.Text & """ """ & txtDest.Text & """ " & sExecOptions
-        sExec.Start()
+        oExec.StartInfo.Arguments = """" & txtSrc.Text & """ """ & txtDest.Text & """ " & sExecOptions
+        oExec.Start()
 
         ' This blocks the form in rounds of five seconds, and the user is asked after each round
         ' whether to keep waiting.
-        Do Until sExec.WaitForExit(5000)
+        Do Until oExec.WaitForExit(5000)
             If MsgBox("The conversion has not yet been completed.  " & _
             "Press retry to wait longer, or cancel to end the process.", _
             MsgBoxStyle.RetryCancel Or MsgBoxStyle.Exclamation) _
             <> MsgBoxResult.Retry Then
-                sExec.Kill()
-                sExec.Dispose()
-                sExec = Nothing
+                oExec.Kill()
+                oExec.Dispose()
+                oExec = Nothing
                 Exit Sub
             End If
         Loop
 
         ' The converter ends with a code other than 0 when it could not convert the model.
-        If sExec.ExitCode = 0 Then
+        If oExec.ExitCode = 0 Then
             MsgBox("Model successfully converted.", MsgBoxStyle.Information Or MsgBoxStyle.OKOnly)
         Else
-            MsgBox("The model could not be converted (converter.exe ended with code " & sExec.ExitCode & ").", _
+            MsgBox("The model could not be converted (converter.exe ended with code " & oExec.ExitCode & ").", _
             MsgBoxStyle.Critical Or MsgBoxStyle.OKOnly)
         End If
-        sExec.Dispose()
+        oExec.Dispose()
 
     End Sub
 
