@@ -78,8 +78,6 @@ Public Class frmMain
     End Sub
 
     Private Sub ResetControls(Optional ByVal bForceDest As Boolean = False)
-        Dim bDestSet As Boolean = False
-
         If File.Exists(txtSrc.Text) Then
             Dim sExt As String = ""
 
