@@ -120,12 +120,12 @@ Public Class Particles
                 ' All systems are destroyed first, so at most one particle system is ever alive.
                 TVCore.Scene.DestroyAllParticleSystems()
                 _Particles = TVCore.Scene.CreateParticleSystem()
-                _Particles.Load("media\particlesystems\" & CType(_SystemXML.GetAttribute("name"), String))
+                _Particles.Load("media\particlesystems\" & _SystemXML.GetAttribute("name"))
 
                 If (_SystemXML.HasAttribute("position")) Then
                     ' Expected format is "x,y,z", for example "0,1.5,-2". Fewer than three parts
                     ' or a non-number throws and ends the demo through the Catch.
-                    Dim PosVector As String() = Split(CType(_SystemXML.GetAttribute("position"), String), ",")
+                    Dim PosVector As String() = Split(_SystemXML.GetAttribute("position"), ",")
                     _Particles.SetGlobalPosition(CType(PosVector(0), Single), CType(PosVector(1), Single), CType(PosVector(2), Single))
                 End If
             End If
